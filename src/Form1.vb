@@ -45,4 +45,16 @@ Public Class Form1
         RichTextBox1.Text = ListBox1.SelectedItem
         highlight(DECODE(Trim(TextBox1.Text)), RichTextBox1)
     End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        addfiles()
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        splittafser()
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        xx()
+    End Sub
 End Class

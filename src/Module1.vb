@@ -830,7 +830,7 @@ Module Module1
     Sub splittafser()
         Dim i As Integer = 1
         Try
-            Dim INFILE As String = My.Computer.FileSystem.ReadAllText("c:\test\s1 .txt", System.Text.Encoding.UTF8)
+            Dim INFILE As String = My.Computer.FileSystem.ReadAllText("c:\test\s1.txt", System.Text.Encoding.UTF8)
             ' The Trim runs before the split, so blanks around the whole file do not end up in the
             ' first or last piece.
             INFILE = Trim(INFILE)

@@ -86,4 +86,36 @@ Public Class Form1Tests
         Assert.Equal({AppName, AppName}, Captions)
         Assert.Empty(Form1.ListBox1.Items)
     End Sub
+
+    ' Under MONO_IOMAP=all, c:\test and c:\muyassar are the folders c:/test and c:/muyassar of the
+    ' working directory.
+    Private Function NewWorkingDirectory() As String
+        Dim work As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName(), "c:")
+        Directory.CreateDirectory(Path.Combine(work, "muyassar"))
+        Directory.CreateDirectory(Path.Combine(work, "test"))
+        Environment.CurrentDirectory = Path.GetDirectoryName(work)
+        Return work
+    End Function
+
+    <Fact>
+    Public Sub GatherThenSplitLeavesTheTextAndAtMostSevenPiecesInTest()
+        Dim work As String = NewWorkingDirectory()
+        File.WriteAllText(Path.Combine(work, "muyassar", "1.txt"), "  a+b+c+d+e+f+g+h  ")
+        Form1.Button3.PerformClick()
+        Form1.Button4.PerformClick()
+        Assert.Equal({AppName, AppName}, Captions)
+        Dim test As String = Path.Combine(work, "test")
+        Assert.Equal("a+b+c+d+e+f+g+h", File.ReadAllText(Path.Combine(test, "s1.txt")))
+        Assert.Equal({"a", "b", "c", "d", "e", "f", "g"}, Enumerable.Range(1, 7).Select(Function(i) File.ReadAllText(Path.Combine(test, i & ".txt"))))
+        Assert.False(File.Exists(Path.Combine(test, "8.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub MissingTafsirFilesEndInTheExceptionMessage()
+        Dim work As String = NewWorkingDirectory()
+        Form1.Button3.PerformClick()
+        Form1.Button4.PerformClick()
+        Assert.Equal({"", ""}, Captions)
+        Assert.Empty(Directory.GetFiles(Path.Combine(work, "test")))
+    End Sub
 End Class
