@@ -55,6 +55,6 @@ Public Class Form1
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        xx()
+        comparewords()
     End Sub
 End Class

@@ -812,7 +812,7 @@ Module Module1
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-    Sub xx()
+    Sub comparewords()
         Dim s As String = "ويقيمون"
         Dim o As String = "وَيُقِيمُونَ"
         ' IgnoreNonSpace makes the comparison skip non-spacing marks, so the bare and the vowelled
