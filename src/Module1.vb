@@ -774,10 +774,8 @@ Module Module1
         Try
             Dim part_path As String
             ayachanged = 0
-            ' This local soura hides the module-level soura array inside this sub. It holds the
-            ' 1-based surah number.
-            Dim soura As Integer
-            soura = Form1.ComboBox1.SelectedIndex + 1
+            Dim sourano As Integer
+            sourano = Form1.ComboBox1.SelectedIndex + 1
             Dim i As Integer
             ' Val reads a leading number and gives 0 when there is none; for example, "12abc"
             ' gives 12 and "abc" gives 0. If the start is above the end, the loop never runs, the
@@ -791,7 +789,7 @@ Module Module1
                     Dim root As String = System.Windows.Forms.Application.StartupPath
                     ' For example, SelectedIndex 1 with i = 5 reads
                     ' StartupPath\Resources\aya\2\5.txt.
-                    part_path = root & "\Resources\aya\" & CStr(soura) & "\" & CStr(i) & ".txt"
+                    part_path = root & "\Resources\aya\" & CStr(sourano) & "\" & CStr(i) & ".txt"
                     Dim arrTextFile() As String = File.ReadAllLines(part_path, (System.Text.Encoding.UTF8))
                     For Each text As String In arrTextFile
                         Form1.ListBox1.Items.Add(text)
