@@ -464,16 +464,15 @@ Module Module1
     ''' keeps its marks while the text loses them, so a term typed with vowel marks finds no match.
     ''' </summary>
     Public Sub highlight(ByVal txt As String, ByVal rich As RichTextBox)
-        Dim str As Regex = New Regex(txt)
-        Dim E As String = DECODE(rich.Text)
+        Dim pattern As Regex = New Regex(txt)
         ' The box text is replaced by its stripped form before matching, so match indexes point at
         ' the characters actually shown. Resetting Text also clears earlier colouring, and the
         ' marks do not come back.
-        rich.Text = E
+        rich.Text = DECODE(rich.Text)
         Try
             ' Each match is selected and coloured red on yellow. The selection is left on the last
             ' match.
-            For Each S As Match In str.Matches(rich.Text)
+            For Each S As Match In pattern.Matches(rich.Text)
                 rich.Select(S.Index, S.Length)
                 rich.SelectionColor = Color.Red
                 rich.SelectionBackColor = Color.Yellow
@@ -483,14 +482,13 @@ Module Module1
         End Try
     End Sub
     Public Sub highlightx(ByVal txt As String, ByVal rich As RichTextBox)
-        Dim str As Regex = New Regex(txt)
-        Dim E As String = DECODE(rich.Text)
+        Dim pattern As Regex = New Regex(txt)
         ' With no list item selected, DECODE receives Nothing and shows an error message, and then
         ' highlighting goes on.
         Dim k As String = DECODE(Form1.ListBox1.SelectedItem)
-        rich.Text = E
+        rich.Text = DECODE(rich.Text)
         Try
-            For Each S As Match In str.Matches(rich.Text)
+            For Each S As Match In pattern.Matches(rich.Text)
                 rich.Select(S.Index, S.Length)
                 rich.SelectionColor = Color.Red
                 rich.SelectionBackColor = Color.Yellow
@@ -505,9 +503,8 @@ Module Module1
     ''' matches with length zero at every position and colours nothing visible.
     ''' </summary>
     Public Sub highlighttest(ByVal txt As String, ByVal rich As RichTextBox)
-        Dim str As Regex = New Regex(txt)
-        Dim E As String = DECODE(rich.Text)
-        rich.Text = E
+        Dim pattern As Regex = New Regex(txt)
+        rich.Text = DECODE(rich.Text)
         Dim s As String = Trim(Form1.TextBox1.Text)
         Try
             For Each matche_a_trouver As Match In Regex.Matches(rich.Text, s)
@@ -786,11 +783,10 @@ Module Module1
             ' The upper bound is read again from TextBox3 on every pass.
             While i <= Val(Form1.TextBox3.Text)
                 Try
-                    Dim root As String = System.Windows.Forms.Application.StartupPath
                     ' For example, SelectedIndex 1 with i = 5 reads
                     ' StartupPath\Resources\aya\2\5.txt.
-                    part_path = root & "\Resources\aya\" & CStr(sourano) & "\" & CStr(i) & ".txt"
-                    Dim arrTextFile() As String = File.ReadAllLines(part_path, (System.Text.Encoding.UTF8))
+                    part_path = System.Windows.Forms.Application.StartupPath & "\Resources\aya\" & CStr(sourano) & "\" & CStr(i) & ".txt"
+                    Dim arrTextFile() As String = File.ReadAllLines(part_path, System.Text.Encoding.UTF8)
                     For Each text As String In arrTextFile
                         Form1.ListBox1.Items.Add(text)
                         ' Each line is followed by its own vbCrLf item, so a file of n lines adds
