@@ -796,7 +796,7 @@ Module Module1
                     i = i + 1
 
                 Catch
-                    MessageBox.Show("أسم السورة غير صحيح", "الباحث في القرآن الكريم", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("أسم السورة غير صحيح", AppName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Form1.ComboBox1.Focus()
                     Exit Sub
                 End Try
@@ -813,7 +813,7 @@ Module Module1
         ' spelling compare equal and the message appears. DECODE reaches the same equality by
         ' stripping the marks.
         If String.Compare(s, o, System.Globalization.CultureInfo.CurrentCulture, Globalization.CompareOptions.IgnoreNonSpace) = 0 Then
-            MessageBox.Show("الكلمتين متطابفتين", "الباحث في القرآن الكريم", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show("الكلمتين متطابفتين", AppName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
     End Sub
     ''' <summary>
@@ -836,7 +836,7 @@ Module Module1
                 If i = 7 Then Exit For
                 i += 1
             Next
-            MessageBox.Show("تم تقسيم الملف الي ملفات فرعية", "الباحث في القرآن الكريم", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("تم تقسيم الملف الي ملفات فرعية", AppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -851,7 +851,7 @@ Module Module1
                 ' parts are joined with no separator.
                 My.Computer.FileSystem.WriteAllText("c:\test\s1.txt", inputsour1, True)
             Next
-            MessageBox.Show("تم تجميع الملفات الخاصة بالسورة في ملف واحد", "الباحث في القرآن الكريم", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("تم تجميع الملفات الخاصة بالسورة في ملف واحد", AppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
